@@ -376,16 +376,7 @@ Partial Public Class Form1
 
         'jetzt die Exif Daten einlesen (compliated)
         ex = add34(exloc) + " -s " + add34(fina) + " -v > " + add34(fitmp)
-        ' A batch file treats % as a variable marker, so each % in a path is doubled to reach the
-        ' tool unchanged.
-        ex = Replace(ex, "%", "%%") 'Prozentzeichen in Dateinamen für die Batchdatei verdoppeln
-        FileOpen(1, fibat, OpenMode.Output)
-        Print(1, ex)
-        FileClose(1)
-        ' Waiting (Wait = True, timeout -1) until the batch file ends ensures the text file is
-        ' complete before it is read below.
-        Shell(fibat, AppWinStyle.NormalFocus, True, -1)
-        Kill(fibat) 'temporäres Script löschen!
+        batch(ex)
         exc = 0
         TextBoxMod.Text = "" 'damit kein Unfug stehen bleibt!
         TextBoxMak.Text = "" 'damit kein Unfug stehen bleibt!
@@ -442,6 +433,19 @@ Partial Public Class Form1
         TopMost = False
     End Sub
 
+    Public Sub batch(ByVal ex As String)
+        ' A batch file treats % as a variable marker, so each % in a path is doubled to reach the
+        ' tool unchanged.
+        ex = Replace(ex, "%", "%%") 'Prozentzeichen in Dateinamen für die Batchdatei verdoppeln
+        FileOpen(1, fibat, OpenMode.Output)
+        Print(1, ex)
+        FileClose(1)
+        ' Waiting (Wait = True, timeout -1) until the batch file ends ensures the text file is
+        ' complete before the caller reads it.
+        Shell(fibat, AppWinStyle.NormalFocus, True, -1)
+        Kill(fibat) 'temporäres Script löschen!
+    End Sub
+
     Public Function add34(ByVal f As String) As String
         Dim tx As String
         ' The path is wrapped in double quotes (character 34).
@@ -460,7 +464,7 @@ Partial Public Class Form1
         End If
         'LatR  et value: "50 (302n/6n)"
         If System.Text.RegularExpressions.Regex.Match(tx, "\d+ \(\d+\/\d+").Success Then
-            Dim m As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(tx, "(\d+) \(")
+            Dim m As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(tx, "(\d+\.?\d*) \(")
             he = Val(m.Groups(1).Value)
         End If
         'nikon value: "5 22 46.48 (1765656/65536)"
@@ -526,5 +530,66 @@ Partial Public Class Form1
         t = e.Substring(i + 2)
         exifval = t
     End Function
+
+    ''' <summary>
+    ''' Texts of the user interface: lng(number, language), language 0 = english, 1 = deutsch.
+    ''' </summary>
+    Public lng(70, 1) As String
+
+    Public Sub defSprachen()
+        lng(1, 0) = "Control" : lng(1, 1) = "Steuerung"
+        lng(2, 0) = "Colours" : lng(2, 1) = "Farben"
+        lng(4, 0) = "Sky" : lng(4, 1) = "Himmel"
+        lng(5, 0) = "Settings" : lng(5, 1) = "Einstellungen"
+        lng(10, 0) = "Load" : lng(10, 1) = "Laden"
+        lng(11, 0) = "Save" : lng(11, 1) = "Speichern"
+        lng(13, 0) = "m high" : lng(13, 1) = "m hoch"
+        lng(14, 0) = "Size" : lng(14, 1) = "Größe"
+        lng(20, 0) = "Zero" : lng(20, 1) = "Null"
+        lng(21, 0) = "Histogram" : lng(21, 1) = "Histogramm"
+        lng(30, 0) = "automatic" : lng(30, 1) = "automatisch"
+        lng(31, 0) = "correct" : lng(31, 1) = "korrigieren"
+        lng(32, 0) = "reload" : lng(32, 1) = "neu laden"
+        lng(37, 0) = "measured" : lng(37, 1) = "gemessen"
+        lng(38, 0) = "set" : lng(38, 1) = "eingestellt"
+        lng(40, 0) = "Horizon" : lng(40, 1) = "Horizont"
+        lng(43, 0) = "Limit" : lng(43, 1) = "Grenze"
+        lng(50, 0) = "Choose colour" : lng(50, 1) = "Farbe wählen"
+        lng(51, 0) = "Colour from picture" : lng(51, 1) = "Farbe aus Bild"
+        lng(60, 0) = "My name" : lng(60, 1) = "Mein Name"
+        lng(61, 0) = "Language:" : lng(61, 1) = "Sprache:"
+        lng(62, 0) = "Temp. text:" : lng(62, 1) = "Temp. Text:"
+        lng(63, 0) = "Temp. batch:" : lng(63, 1) = "Temp. Batch:"
+        lng(65, 0) = "ExifTool was not found. Please set its place on the settings tab."
+        lng(65, 1) = "ExifTool wurde nicht gefunden. Bitte auf der Seite Einstellungen angeben, wo es liegt."
+        lng(66, 0) = "Please pick exiftool.exe." : lng(66, 1) = "Bitte exiftool.exe auswählen."
+        lng(67, 0) = " is not exiftool.exe" : lng(67, 1) = " ist nicht exiftool.exe"
+    End Sub
+
+    Public Sub setSprache(ByVal l As Integer)
+        TabPage1.Text = lng(1, l)
+        TabPage2.Text = lng(2, l)
+        TabPage3.Text = lng(40, l)
+        TabPage4.Text = lng(4, l)
+        TabPage5.Text = lng(5, l)
+        Button1Laden.Text = lng(10, l)
+        Button2Speichern.Text = lng(11, l)
+        Label4mhoch.Text = lng(13, l)
+        Label1Groesse.Text = lng(14, l)
+        Button8Null.Text = lng(20, l)
+        Button11HoriNull.Text = lng(20, l)
+        Button9Histo.Text = lng(21, l)
+        Button6HoriAuto.Text = lng(30, l)
+        Button7HoriKorr.Text = lng(31, l)
+        Button10HoriNeu.Text = lng(32, l)
+        Label13Horizont.Text = lng(40, l)
+        Label14Limit.Text = lng(43, l)
+        Button41FarbWahl.Text = lng(50, l)
+        Button42FarbPick.Text = lng(51, l)
+        Label59Name.Text = lng(60, l)
+        Label57Language.Text = lng(61, l)
+        Label55TempTxt.Text = lng(62, l)
+        Label53Batch.Text = lng(63, l)
+    End Sub
 
 End Class

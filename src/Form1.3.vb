@@ -148,10 +148,11 @@ Partial Public Class Form1
     End Sub
 
     Function file(ByVal path As String) As String
-        file = path
+        file = Replace(path, "/", "\")
         Dim c As Integer
-        ' InStr is 1-based and Substring is 0-based, so Substring(c) drops the backslash itself.
-        ' For example, "C:\a\b.exe" gives "b.exe", and a path with no backslash comes back whole.
+        ' InStr is 1-based and Substring is 0-based, so Substring(c) drops the separator itself.
+        ' For example, "C:\a\b.exe" or "/a/b.exe" gives "b.exe", and a path with no separator comes
+        ' back whole.
         c = InStr(file, "\")
         Do While InStr(c + 1, file, "\") > 0
             c = InStr(c + 1, file, "\")
@@ -160,14 +161,14 @@ Partial Public Class Form1
     End Function
 
     Function verz(ByVal path As String) As String
-        verz = path
+        verz = Replace(path, "/", "\")
         Dim c As Integer
         c = InStr(verz, "\")
         Do While InStr(c + 1, verz, "\") > 0
             c = InStr(c + 1, verz, "\")
         Loop
-        ' For example, "C:\a\b.exe" gives "C:\a".
-        verz = verz.Substring(0, c - 1)
+        ' For example, "C:\a\b.exe" gives "C:\a", "/a/b.exe" gives "/a", and "c:" gives "".
+        verz = path.Substring(0, Math.Max(c - 1, 0))
     End Function
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -704,14 +705,16 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7HoriKorr.Click
-        ' Phase and fine amplitude are stored before horicalc. The sliders are then zeroed so the
-        ' corrected image starts from no offset.
+        ' Phase and amplitude are stored before horicalc, which applies them and which saving
+        ' applies again at full size. The controls are then zeroed so the corrected image starts
+        ' from no offset.
         horimm(2).X = TrackBar1HoriH.Value
-        horimm(2).Y = TrackBar2HoriV.Value
+        horimm(2).Y = getHoriV()
         horicalc(picmap(1))
         Button7HoriKorr.Enabled = False
         TrackBar1HoriH.Value = 0
         TrackBar2HoriV.Value = 0
+        Radio000.Checked = True
         hres2 = ""
         Label13Horizont.Text = hres1 & hres2
         horiz(0) = -1
@@ -720,5 +723,288 @@ Partial Public Class Form1
 
     End Sub
 
+
+    Public Sub DisplayPic()
+        If fina = "" Then Return
+        ' picmap(1) gets the colours into picmap(2), which is shown shifted in picmap(3) with the
+        ' sky cap, the horizon lines and the histogram over it.
+        faerbe(picmap(1), picmap(2))
+        Using g As Graphics = Graphics.FromImage(picmap(3))
+            rundum(g, picmap(2), picshift)
+            himmelkappe(g, picmap(3).Width, picmap(3).Height)
+            If modus = "hori" Or modus = "horimanu" Then
+                Horizont()
+                rundum(g, picmap(5), picshift)
+            End If
+            If histo.hi > 0 Then g.DrawImage(picmap(6), histo.le, histo.tp, 258, 258)
+        End Using
+        Timer1.Enabled = histo.hi > 0
+        PictureBox1.Image = picmap(3)
+        PictureBox1.Refresh()
+        LabelShift.Text = "Shift = " & CInt(picshift)
+    End Sub
+
+    Sub rundum(ByVal g As Graphics, ByVal bild As Bitmap, ByVal s As Single)
+        ' A 360-degree panorama has no edge: what is shifted out on one side comes in on the other.
+        g.DrawImage(bild, s, 0, bild.Width, bild.Height)
+        g.DrawImage(bild, s - bild.Width, 0, bild.Width, bild.Height)
+    End Sub
+
+    Sub himmelkappe(ByVal g As Graphics, ByVal breit As Integer, ByVal hoch As Integer)
+        ' skymap is stretched over the upper half; TileFlipXY keeps its edges from fading.
+        Using ia As New Imaging.ImageAttributes
+            ia.SetWrapMode(Drawing2D.WrapMode.TileFlipXY)
+            g.DrawImage(skymap, New Rectangle(0, 0, breit, hoch \ 2), 0, 0, 2, 256, GraphicsUnit.Pixel, ia)
+        End Using
+    End Sub
+
+    Private Sub PictureBox1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PictureBox1.MouseDown
+        If fina = "" Then Return
+        If getpick Then
+            himmel = picmap(3).GetPixel(Math.Min(e.X, picmap(3).Width - 1), Math.Min(e.Y, picmap(3).Height - 1))
+            getpick = False
+            PictureBox1.Cursor = Cursors.Hand
+            zeigeHimmel()
+            DisplayPic()
+        ElseIf e.Button = MouseButtons.Left Then
+            mausdown = e.X
+        End If
+    End Sub
+
+    Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PictureBox1.MouseMove
+        If mausdown < 0 Or e.Button <> MouseButtons.Left Then Return
+        picshift = (picshift + e.X - mausdown) Mod picmap(2).Width
+        If picshift < 0 Then picshift += picmap(2).Width
+        mausdown = e.X
+        DisplayPic()
+    End Sub
+
+    Private Sub PictureBox1_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PictureBox1.MouseUp
+        mausdown = -1
+    End Sub
+
+    Private Sub LabelShift_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelShift.Click
+        picshift = 0
+        DisplayPic()
+    End Sub
+
+    Private Sub PictureBoxSlider_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PictureBoxSlider.MouseDown
+        ' sli(0).sl holds the slider being dragged, 0 = none.
+        sli(0).sl = 0
+        For i As Integer = 1 To 7
+            If e.Y >= sli(i).tp And e.Y <= sli(i).fb And e.X >= sli(i).m0 And e.X <= sli(i).m3 Then sli(0).sl = i
+        Next
+        PictureBoxSlider_MouseMove(sender, e)
+    End Sub
+
+    Private Sub PictureBoxSlider_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PictureBoxSlider.MouseMove
+        Dim i As Integer = sli(0).sl
+        If i = 0 Or e.Button <> MouseButtons.Left Then Return
+        ' The inverse of sliderpaint: the track from fl to fr holds -100 to 100.
+        sli(i).va = Math.Max(-100, Math.Min(100, CInt((e.X - sli(i).fl) * 200 / (sli(i).fr - sli(i).fl) - 100)))
+        sliderpaint()
+        ' va = 0 gives the neutral values of resetColors.
+        vaeri.ro = 1 + sli(1).va / 200
+        vaeri.gr = 1 + sli(2).va / 200
+        vaeri.bl = 1 + sli(3).va / 200
+        vaeri.sa = 1 + sli(4).va / 100
+        vaeri.he = sli(5).va / 250
+        vaeri.ko = 2 ^ (sli(6).va / 100)
+        vaeri.ga = 2 ^ (-sli(7).va / 100)
+        colorchanged = True
+        DisplayPic()
+    End Sub
+
+    Private Sub PictureBoxSlider_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PictureBoxSlider.MouseUp
+        sli(0).sl = 0
+    End Sub
+
+    Function holePixel(ByVal bmp As Bitmap) As Integer()
+        Dim bd As Imaging.BitmapData = bmp.LockBits(New Rectangle(0, 0, bmp.Width, bmp.Height), Imaging.ImageLockMode.ReadOnly, Imaging.PixelFormat.Format32bppArgb)
+        Dim px(bmp.Width * bmp.Height - 1) As Integer
+        Runtime.InteropServices.Marshal.Copy(bd.Scan0, px, 0, px.Length)
+        bmp.UnlockBits(bd)
+        Return px
+    End Function
+
+    Public Sub histoUpdate()
+        If histo.hi = 0 Or fina = "" Then Return
+        ' n(0, v) counts the brightness v, n(1..3, v) red, green and blue.
+        Dim n(3, 255) As Integer
+        Dim r, gr, b, k, max As Integer
+        For Each c As Integer In holePixel(picmap(2))
+            r = (c >> 16) And 255
+            gr = (c >> 8) And 255
+            b = c And 255
+            n(0, (r + gr + b) \ 3) += 1
+            n(1, r) += 1
+            n(2, gr) += 1
+            n(3, b) += 1
+        Next
+        For k = 0 To 255
+            If histo.hi = 1 Then max = Math.Max(max, n(0, k)) Else max = Math.Max(max, Math.Max(n(1, k), Math.Max(n(2, k), n(3, k))))
+        Next
+        ' A new histogram gets its bars stretched to the box height; later ones keep that scale.
+        If histo.nw Or histo.sx <= 0 Then
+            histo.sx = 256 / Math.Max(max, 1)
+            histo.nw = False
+        End If
+        Dim stift() As Pen = {Pens.Black, Pens.Red, Pens.Green, Pens.Blue}
+        Using g As Graphics = Graphics.FromImage(picmap(6))
+            g.Clear(Color.FromArgb(200, 255, 255, 255))
+            g.DrawRectangle(Pens.Gray, 0, 0, 257, 257)
+            For j As Integer = If(histo.hi = 1, 0, 1) To If(histo.hi = 1, 0, 3)
+                For k = 0 To 255
+                    g.DrawLine(stift(j), k + 1, 256, k + 1, 256 - Math.Min(255, CInt(n(j, k) * histo.sx)))
+                Next
+            Next
+        End Using
+    End Sub
+
+    Public Sub horicalc(ByVal bmp As Bitmap)
+        ' Each column moves up or down by the red line's offset, the amplitude horimm(2).Y (in
+        ' full-size pixels) times the sine of its angle plus the phase horimm(2).X.
+        Dim w As Integer = bmp.Width
+        Dim h As Integer = bmp.Height
+        Dim p As Double = h / picdim(0, 1)
+        Dim alt() As Integer = holePixel(bmp)
+        Dim neu(alt.Length - 1) As Integer
+        Dim off As Integer
+        For x As Integer = 0 To w - 1
+            off = CInt(p * horimm(2).Y * Math.Sin((360 * x / w + horimm(2).X) * Math.PI / 180))
+            For y As Integer = 0 To h - 1
+                neu(y * w + x) = alt(Math.Min(h - 1, Math.Max(0, y + off)) * w + x)
+            Next
+        Next
+        Dim bd As Imaging.BitmapData = bmp.LockBits(New Rectangle(0, 0, w, h), Imaging.ImageLockMode.WriteOnly, Imaging.PixelFormat.Format32bppArgb)
+        Runtime.InteropServices.Marshal.Copy(neu, 0, bd.Scan0, neu.Length)
+        bmp.UnlockBits(bd)
+    End Sub
+
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11HoriNull.Click
+        busy = True
+        Radio000.Checked = True
+        TrackBar2HoriV.Value = 0
+        TrackBar1HoriH.Value = 0
+        busy = False
+        doHoriV()
+    End Sub
+
+    Private Sub Button10HoriNeu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10HoriNeu.Click
+        horiz(0) = -1
+        reload()
+    End Sub
+
+    Public Sub zeigeHimmel()
+        ' Row r of skymap (top first) lies at the height h, in percent of the upper half above
+        ' the horizon: opaque above TrackBar1, fading to transparent at TrackBar2.
+        Dim h As Double
+        Dim a As Integer
+        For r As Integer = 0 To 255
+            h = 100 * (256 - r) / 256
+            If h >= TrackBar1.Value Then
+                a = 255
+            ElseIf h <= TrackBar2.Value Or TrackBar2.Value >= TrackBar1.Value Then
+                a = 0
+            Else
+                a = CInt(255 * (h - TrackBar2.Value) / (TrackBar1.Value - TrackBar2.Value))
+            End If
+            skymap.SetPixel(0, r, Color.FromArgb(a, himmel))
+            skymap.SetPixel(1, r, Color.FromArgb(a, himmel))
+        Next
+        Dim vorschau As New Bitmap(PictureBox2.Width, PictureBox2.Height)
+        Using g As Graphics = Graphics.FromImage(vorschau)
+            g.Clear(Color.White)
+            himmelkappe(g, vorschau.Width, 2 * vorschau.Height)
+        End Using
+        PictureBox2.Image = vorschau
+    End Sub
+
+    Private Sub Button41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button41FarbWahl.Click
+        ColorDialog1.Color = himmel
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then himmel = ColorDialog1.Color
+        zeigeHimmel()
+        DisplayPic()
+    End Sub
+
+    Private Sub Button42_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button42FarbPick.Click
+        getpick = True
+        PictureBox1.Cursor = Cursors.Cross
+    End Sub
+
+    Private Sub Button43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button43Reset.Click
+        himmel = Color.FromArgb(255, 127, 127, 255)
+        TrackBar1.Value = 100
+        TrackBar2.Value = 99
+        zeigeHimmel()
+        DisplayPic()
+    End Sub
+
+    Private Sub TrackBar12_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.Scroll, TrackBar2.Scroll
+        zeigeHimmel()
+        DisplayPic()
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3Ricoh.Click
+        ' 360-degree viewers take a RICOH THETA S picture for a panorama.
+        If TextBoxMak.Text = "RICOH" And TextBoxMod.Text = "RICOH THETA S" Then
+            TextBoxMak.Text = exli(1).val
+            TextBoxMod.Text = exli(2).val
+        Else
+            TextBoxMak.Text = "RICOH"
+            TextBoxMod.Text = "RICOH THETA S"
+        End If
+    End Sub
+
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5WellaRia.Click
+        If TextBoxArtist.Text = TextBox51Name.Text Then TextBoxArtist.Text = "" Else TextBoxArtist.Text = TextBox51Name.Text
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4Google.Click
+        Process.Start("https://www.google.com/maps?q=" & If(TextBoxLatR.Text = "S", "-", "") & TextBoxLat.Text _
+            & "," & If(TextBoxLonR.Text = "W", "-", "") & TextBoxLon.Text)
+    End Sub
+
+    Private Sub Button51_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button51Download.Click
+        Process.Start("https://exiftool.org/")
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2Speichern.Click
+        If fina = "" Then Return
+        Dim d As New SaveFileDialog
+        d.Filter = "JPEG|*.jpg"
+        d.InitialDirectory = verz(fina)
+        d.FileName = IO.Path.GetFileNameWithoutExtension(fina) & "_fix.jpg"
+        If d.ShowDialog = DialogResult.OK Then speichern(d.FileName)
+        d.Dispose()
+    End Sub
+
+    Public Sub speichern(ByVal ziel As String)
+        ' The full-size result in picmap(4): colours, horizon correction, shift and sky cap.
+        Dim bild As New Bitmap(picdim(0, 0), picdim(0, 1))
+        faerbe(picmap(0), bild)
+        If horimm(2).Y <> 0 Then horicalc(bild)
+        Using g As Graphics = Graphics.FromImage(picmap(4))
+            rundum(g, bild, picshift * picdim(0, 0) / picdim(1, 0))
+            himmelkappe(g, picdim(0, 0), picdim(0, 1))
+        End Using
+        bild.Dispose()
+        picmap(4).Save(ziel, Imaging.ImageFormat.Jpeg)
+        ' The original's tags, and the first tab's fields on top of them.
+        Dim ex As String = add34(exloc) + " -overwrite_original -TagsFromFile " + add34(fina) + " -all:all" _
+            + exiftag("Make", TextBoxMak.Text) + exiftag("Model", TextBoxMod.Text) + exiftag("Artist", TextBoxArtist.Text)
+        If Button4Google.Enabled Then
+            ex = ex + exiftag("GPSLatitude", TextBoxLat.Text) + exiftag("GPSLatitudeRef", TextBoxLatR.Text) _
+                + exiftag("GPSLongitude", TextBoxLon.Text) + exiftag("GPSLongitudeRef", TextBoxLonR.Text) _
+                + exiftag("GPSAltitude", TextBoxHoh.Text)
+        End If
+        batch(ex + " " + add34(ziel))
+    End Sub
+
+    Function exiftag(ByVal name As String, ByVal wert As String) As String
+        ' "?" stands for a tag that the original does not have.
+        If wert = "?" Then Return ""
+        Return " " + add34("-" + name + "=" + wert)
+    End Function
 
 End Class
