@@ -445,7 +445,7 @@ Partial Public Class Form1
         p = picmap(1).Height() / picmap(0).Height()
         horipkt(0).y0 = CInt((100 - horipkt(0).y1) / p)
         horipkt(1).y0 = CInt((100 - horipkt(1).y1) / p)
-        dx = CInt(horipkt(1).y0 - horipkt(0).y0) / 2
+        dx = CInt(horipkt(0).y0 - horipkt(1).y0) / 2
 
         dx = Int(dx + 0.5)
 
@@ -684,13 +684,13 @@ Partial Public Class Form1
         ' The phase is the mean angle of the two extremes, reflected against 180 or 360 depending
         ' on which extreme lies first.
         tmp = CInt((horipkt(0).x2 + horipkt(1).x2) / 2)
-        If horipkt(0).x2 < horipkt(1).x2 Then
+        If horipkt(0).x2 > horipkt(1).x2 Then
             tmp = 180 - tmp
         Else
             tmp = 360 - tmp
         End If
-        If tmp > 360 Then tmp -= 360
-        If tmp < -360 Then tmp += 360
+        If tmp > 180 Then tmp -= 360
+        If tmp < -180 Then tmp += 360
         TrackBar1HoriH.Value = tmp
 
         horiz(0) = -1
