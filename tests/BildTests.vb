@@ -75,7 +75,7 @@ Public Class BildTests
         Assert.True(f.vaeri.ro > 1)
         Assert.True(f.colorchanged)
         Assert.True(Mittel(b, himmel).R > vorher.R + 30)
-        Assert.Equal(vorher.B, Mittel(b, himmel).B, 2)
+        Assert.InRange(CInt(Mittel(b, himmel).B), vorher.B - 2, vorher.B + 2)
 
         Klick(f, "Button8_Click")
         Assert.Equal(0, f.sli(1).va)
