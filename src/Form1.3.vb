@@ -751,11 +751,10 @@ Partial Public Class Form1
     End Sub
 
     Sub himmelkappe(ByVal g As Graphics, ByVal breit As Integer, ByVal hoch As Integer)
-        ' skymap is stretched over the upper half; TileFlipXY keeps its edges from fading.
-        Using ia As New Imaging.ImageAttributes
-            ia.SetWrapMode(Drawing2D.WrapMode.TileFlipXY)
-            g.DrawImage(skymap, New Rectangle(0, 0, breit, hoch \ 2), 0, 0, 2, 256, GraphicsUnit.Pixel, ia)
-        End Using
+        ' skymap is stretched over the upper half. Nearest neighbour and a width reaching out on both
+        ' sides keep the cap's edges from fading.
+        g.InterpolationMode = Drawing2D.InterpolationMode.NearestNeighbor
+        g.DrawImage(skymap, New Rectangle(-breit, 0, 3 * breit, hoch \ 2))
     End Sub
 
     Private Sub PictureBox1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PictureBox1.MouseDown
