@@ -173,6 +173,7 @@ Partial Public Class Form1
         horiz(0) = -1 ' zur kennzeichnung dass die Korrekturlinien etc gelöscht sind!
         If fina > "" Then
             makemaps()
+            If horimm(2).Y <> 0 Then horicalc(picmap(1)) 'die Korrektur bleibt, bis neu geladen wird
             DisplayPic()
         End If
         busy = False 'das setzen von PictureBox1.Width/Height löste Resize aus! dagegen => busy

@@ -591,6 +591,7 @@ Partial Class Form1
         '
         'LangBox
         '
+        Me.LangBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.LangBox.FormattingEnabled = True
         Me.LangBox.Items.AddRange(New Object() {"english", "deutsch"})
         Me.LangBox.Location = New System.Drawing.Point(110, 130)
