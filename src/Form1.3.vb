@@ -425,11 +425,11 @@ Partial Public Class Form1
         Next i
 
         For i = 0 To horipkt(0).y1
-            horiz(i) = 0
+            horizid(i) = 0
         Next i
         If horipkt(1).y1 > 0 Then
             For i = horipkt(1).y1 To 200
-                horiz(i) = 0
+                horizid(i) = 0
             Next i
         End If
         ' A column is dropped when it jumps more than 3 px from the column before it, provided

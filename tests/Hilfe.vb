@@ -16,6 +16,7 @@ Module Hilfe
             k.SetValue("ExifTextName", Ordner & "\exiftool.txt")
             k.SetValue("Language", sprache)
             k.SetValue("MyName", "Kim Tester")
+            k.SetValue("MainFormWidth", 660)
         End Using
         Dim f As New PanoFix.Form1()
         f.Show()

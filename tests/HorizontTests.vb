@@ -9,14 +9,14 @@ Public Class HorizontTests
     Public Sub AutomatischFindsAmplitudeAndPhaseAndKorrigierenFlattensTheHorizon()
         Dim f As PanoFix.Form1 = NeueForm()
         Laden(f, Panorama(2000, 1000, 40, 30, ""))
-        f.TabControl1.SelectedIndex = 2
+        f.Width = 960 ' the lower extreme near 60 degrees then lies in the first 200 columns
         Klick(f, "TabPage3_Enter")
         Assert.InRange(Spanne(f), 70, 90)
 
         Klick(f, "Button6_Click")
         Assert.True(f.Radio000.Checked)
         Assert.InRange(f.TrackBar2HoriV.Value, 36, 44)
-        Assert.InRange(f.TrackBar1HoriH.Value, 25, 35)
+        Assert.InRange(f.TrackBar1HoriH.Value, 27, 33)
 
         Klick(f, "Button7_Click")
         Assert.InRange(Spanne(f), 0, 10)
