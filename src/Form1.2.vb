@@ -15,8 +15,9 @@ Partial Public Class Form1
         Next
         sp = sp + "\" + name
         If Not found Then
-            rk.CreateSubKey(sp)
+            rk.CreateSubKey(sp).Close()
         End If
+        sk.Close()
         sk = rk.OpenSubKey(sp)
         found = False
         For Each teil In sk.GetSubKeyNames
@@ -26,8 +27,9 @@ Partial Public Class Form1
         Next
         sp = sp + "\" + prog
         If Not found Then
-            rk.CreateSubKey(sp)
+            rk.CreateSubKey(sp).Close()
         End If
+        sk.Close()
         rk.Close()
     End Sub
 
@@ -65,9 +67,12 @@ Partial Public Class Form1
         Dim rk As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser
         ' The key is opened writable because SetValue needs write access.
         Dim sk As Microsoft.Win32.RegistryKey = rk.OpenSubKey(sa, True)
-        sk.SetValue("MainFormTop", Me.Top)
-        sk.SetValue("MainFormLeft", Me.Left)
-        sk.SetValue("MainFormWidth", Me.Width)
+        ' A minimized window stands far off screen, so its place is not kept.
+        If Me.WindowState <> FormWindowState.Minimized Then
+            sk.SetValue("MainFormTop", Me.Top)
+            sk.SetValue("MainFormLeft", Me.Left)
+            sk.SetValue("MainFormWidth", Me.Width)
+        End If
         sk.SetValue("Language", LangBox.SelectedIndex)
         sk.SetValue("ExifToolLocation", exloc)
         sk.SetValue("ExifBatchName", fibat)
@@ -318,11 +323,12 @@ Partial Public Class Form1
         Dim i As Integer
         Dim fos As OpenFileDialog = New OpenFileDialog
         i = fos.ShowDialog
+        ' A cancelled dialog leaves FileName empty, and the previous picture is kept.
+        If fos.FileName = "" Then fos.Dispose() : Exit Sub
         Me.Text = ""
         fina = fos.FileName
         fos.Dispose()
-        ' A cancelled dialog leaves FileName empty, and the previous picture is kept.
-        If fina = "" Then Exit Sub
+        If picmap(0) IsNot Nothing Then picmap(0).Dispose()
         picmap(0) = New Bitmap(fina)
         picpoint = Cursors.SizeWE
         PictureBox1.Cursor = picpoint
@@ -333,6 +339,7 @@ Partial Public Class Form1
     Private Sub reload()
         Me.Text = ""
         If fina = "" Then Exit Sub
+        If picmap(0) IsNot Nothing Then picmap(0).Dispose()
         picmap(0) = New Bitmap(fina)
         picpoint = Cursors.SizeWE
         PictureBox1.Cursor = picpoint
@@ -383,11 +390,14 @@ Partial Public Class Form1
         TextBoxMak.Text = "" 'damit kein Unfug stehen bleibt!
         GPSOK.Text = ""
         FileOpen(1, fitmp, OpenMode.Input)
-        Do Until EOF(1)
-            exc = exc + 1
-            exifdat(LineInput(1))
-        Loop
-        FileClose(1)
+        Try
+            Do Until EOF(1)
+                exc = exc + 1
+                exifdat(LineInput(1))
+            Loop
+        Finally
+            FileClose(1)
+        End Try
         Kill(fitmp) 'temporäre exif infodatei löschen!
         TextBoxMak.Text = exli(1).val
         TextBoxMod.Text = exli(2).val
@@ -469,13 +479,13 @@ Partial Public Class Form1
             he = Val(m.Groups(1).Value)
         End If
         'nikon value: "5 22 46.48 (1765656/65536)"
-        If System.Text.RegularExpressions.Regex.Match(tx, "\d+ \d+ \d.*? \(\d+\/\d+").Success Then
-            Dim m As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(tx, "(\d+) (\d+) (\d+\.\d*) ")
+        If System.Text.RegularExpressions.Regex.Match(tx, "\d+ \d+\.?\d* \d.*? \(\d+\/\d+").Success Then
+            Dim m As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(tx, "(\d+) (\d+\.?\d*) (\d+\.?\d*) ")
             he = Val(m.Groups(1).Value) + Val(m.Groups(2).Value) / 60 + Val(m.Groups(3).Value) / 3600
         End If
         'LAtR  etValue: "50"
-        If (Val(tx) <> 0) And InStr(tx, " ") < 0 Then
-            he = tx
+        If (Val(t) <> 0) And InStr(t, " ") = 0 Then
+            he = Val(t)
         End If
         'microsoft: "52 deg 18' 60.00"" N (52.4, "
         If System.Text.RegularExpressions.Regex.Match(tx, "\d+ deg \d+. \d.*? \(\d+\/\d+").Success Then
@@ -493,9 +503,9 @@ Partial Public Class Form1
         Dim i, j, k As Integer
         Dim s, label As String
         i = InStr(t, ")")
-        ' Only lines whose first ")" lies in the first half and which contain "=" are used. From "
+        ' Only lines whose first ")" lies in the first half and before an "=" are used. From "
         ' 3) Make = Foo", the number is 3, the label is MAKE and the value is Foo.
-        If i > 0 And i < Len(t) / 2 And InStr(t, "=") > 0 Then
+        If i > 0 And i < Len(t) / 2 And InStr(t, "=") > i Then
             j = i - 2
             s = t.Substring(j, 2)
             k = Val(s)

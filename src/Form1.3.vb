@@ -186,7 +186,7 @@ Partial Public Class Form1
         Dim akerg As Integer
         Dim anam As String
         d.InitialDirectory = verz(exloc)
-        d.Title = MessageBox.Show(lng(66, LangBox.SelectedIndex))
+        d.Title = lng(66, LangBox.SelectedIndex)
         d.Filter = "Programme|*.exe"
         Do
             akerg = d.ShowDialog
@@ -323,12 +323,12 @@ Partial Public Class Form1
         wmax = w - 1
         ymin = CInt(picmap(1).Height() / 2)
         dpInch = 0
-        If fina = "" Then Exit Sub
+        If fina = "" Then myPen.Dispose() : Exit Sub
 
         ' horiz(0) doubles as a cache flag. Any value of -1 or more than -1 is handled
         ' differently: -1 forces a full recompute, and anything else returns at once. Every caller
         ' that changes a horizon setting sets horiz(0) = -1 first.
-        If horiz(0) > -1 Then Return
+        If horiz(0) > -1 Then myPen.Dispose() : Return
 
         ReDim horiz(picmap(1).Width)
         horiz(0) = 0

@@ -27,7 +27,7 @@ Public Class StartTests
     Public Sub LoadingShowsSizeRatioAndMetadata()
         Dim f As PanoFix.Form1 = NeueForm()
         Laden(f, Panorama(800, 400, 0, 0, "-Make=Canon ""-Model=EOS 5"" -GPSLatitude=52.520094 -GPSLatitudeRef=N " &
-              "-GPSLongitude=13.410139 -GPSLongitudeRef=W -GPSAltitude=34.5 -GPSAltitudeRef=0"))
+              "-GPSLongitude=13.410139 -GPSLongitudeRef=W -GPSAltitude=34.5 -GPSAltitudeRef=0 ""-XMP:Rights=(c) Kim Tester 2024, all rights reserved"""))
         Assert.Equal("Size 800 x 400", f.Label1Groesse.Text)
         Assert.Equal("2:1", f.LabelAspectRatio.Text)
         Assert.Equal(Color.ForestGreen, f.LabelAspectRatio.ForeColor)
@@ -39,6 +39,18 @@ Public Class StartTests
         Assert.Equal("W", f.TextBoxLonR.Text)
         Assert.Equal("34.5", f.TextBoxHoh.Text)
         Assert.True(f.Button4Google.Enabled)
+
+        ' Laden, then Cancel: the picture, its name and the title stay.
+        Dim name As String = f.fina
+        Dim zu As New Timer With {.Interval = 300}
+        AddHandler zu.Tick, Sub()
+                                zu.Stop()
+                                Application.OpenForms(Application.OpenForms.Count - 1).Close()
+                            End Sub
+        zu.Start()
+        Klick(f, "Button1_Click")
+        Assert.Equal(name, f.fina)
+        Assert.Equal("PanoFix: " & name, f.Text)
 
         ' Without a position and not 2:1: the ratio in red, GoogleMaps off, no tag kept from before.
         Laden(f, Panorama(600, 400, 0, 0, ""))
@@ -68,6 +80,9 @@ Public Class StartTests
         Assert.Equal("34.5", f.coord("34.5 (69/2)"))
         Assert.Equal("50", f.coord("50 (300/6)"))
         Assert.Equal("-12.5", f.coord("-12.5 (25/2)"))
+        Assert.Equal("52.52", f.coord("52 31 12 (52/1 31/1 12/1)"))
+        Assert.Equal("52.52", f.coord("52 31.2 0 (52/1 312/10 0/1)"))
+        Assert.Equal("-50.5", f.coord("-50.5"))
         Assert.Equal("0", f.coord("?"))
     End Sub
 End Class
