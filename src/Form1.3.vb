@@ -339,7 +339,8 @@ Partial Public Class Form1
             ' This estimates the threshold automatically. In each column it finds the first
             ' downward brightness drop of more than 20 in the 201-row band around the middle and
             ' takes the midpoint of the two values, e.g. 180 above and 100 below gives 140.
-            ' Columns without such a drop add 0, which pulls the average down.
+            ' Columns without such a drop add 0, which pulls the average down; the result is kept
+            ' within the track bar's range.
             For i = 1 To wmax
                 MyColor = picmap(1).GetPixel(i, ymin - 101)
                 brightup = CInt(MyColor.R / 3 + MyColor.G / 3 + MyColor.B / 3)
@@ -357,7 +358,7 @@ Partial Public Class Form1
 
             Next i
 
-            TrackBar3Limit.Value = CInt(dpInch / wmax)
+            TrackBar3Limit.Value = Math.Max(TrackBar3Limit.Minimum, Math.Min(TrackBar3Limit.Maximum, CInt(dpInch / wmax)))
             Label14Limit.Text = lng(43, LangBox.SelectedIndex) & Str(TrackBar3Limit.Value)
         End If
         modus = "hori"

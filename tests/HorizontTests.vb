@@ -51,4 +51,18 @@ Public Class HorizontTests
         Assert.InRange(Spanne(f), 0, 12)
         f.Close()
     End Sub
+
+    <Fact>
+    Public Sub APictureWithoutABrightnessDropGetsTheLowestLimit()
+        Dim f As PanoFix.Form1 = NeueForm()
+        Dim name As String = IO.Path.Combine(Ordner, Guid.NewGuid().ToString("N") & ".jpg")
+        Using b As New Bitmap(800, 400), g As Graphics = Graphics.FromImage(b)
+            g.Clear(Color.FromArgb(20, 20, 30)) ' a night without a horizon to find
+            b.Save(name, Imaging.ImageFormat.Jpeg)
+        End Using
+        Laden(f, name)
+        Klick(f, "TabPage3_Enter")
+        Assert.Equal(f.TrackBar3Limit.Minimum, f.TrackBar3Limit.Value)
+        f.Close()
+    End Sub
 End Class
