@@ -40,15 +40,19 @@ Public Class StartTests
         Assert.Equal("34.5", f.TextBoxHoh.Text)
         Assert.True(f.Button4Google.Enabled)
 
-        ' Laden, then Cancel: the picture, its name and the title stay.
+        ' Laden, then Cancel: the picture, its name and the title stay. The dialog opens in an
+        ' empty folder, as Mono's hangs when it is closed while it makes thumbnails.
         Dim name As String = f.fina
+        IO.Directory.CreateDirectory(IO.Path.Combine(Ordner, "leer"))
+        Environment.CurrentDirectory = IO.Path.Combine(Ordner, "leer")
         Dim zu As New Timer With {.Interval = 300}
         AddHandler zu.Tick, Sub()
-                                zu.Stop()
-                                Application.OpenForms(Application.OpenForms.Count - 1).Close()
+                                Dim d As Form = Application.OpenForms(Application.OpenForms.Count - 1)
+                                If d IsNot f Then d.Close()
                             End Sub
         zu.Start()
         Klick(f, "Button1_Click")
+        zu.Stop()
         Assert.Equal(name, f.fina)
         Assert.Equal("PanoFix: " & name, f.Text)
 
