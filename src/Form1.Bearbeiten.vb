@@ -181,7 +181,7 @@ Partial Public Class Form1
         Panel1.Visible = False 'demosaik
     End Sub
 
-    Private Sub Label8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label52EXIFtoolLoc.Click
+    Private Sub Label52EXIFtoolLoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label52EXIFtoolLoc.Click
         Dim d As New OpenFileDialog
         Dim akerg As Integer
         Dim anam As String
@@ -200,7 +200,7 @@ Partial Public Class Form1
         Button1Laden.Enabled = True
     End Sub
 
-    Private Sub Label10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label54BatchLoc.Click
+    Private Sub Label54BatchLoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label54BatchLoc.Click
         Dim d As FolderBrowserDialog
         Dim akerg As Integer
         d = FolderBrowserDialog1
@@ -212,7 +212,7 @@ Partial Public Class Form1
         Label54BatchLoc.Text = fibat
     End Sub
 
-    Private Sub Label12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label56TempTxtLoc.Click
+    Private Sub Label56TempTxtLoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label56TempTxtLoc.Click
         Dim d As FolderBrowserDialog
         Dim akerg As Integer
         d = FolderBrowserDialog1
@@ -317,12 +317,12 @@ Partial Public Class Form1
         myPen.DashPattern = dashValues
 
         Dim p, dx, ddx As Single
-        Dim dpInch As Long
+        Dim brightsum As Long
 
         w = picmap(1).Width()
         wmax = w - 1
         ymin = CInt(picmap(1).Height() / 2)
-        dpInch = 0
+        brightsum = 0
         If fina = "" Then myPen.Dispose() : Exit Sub
 
         ' horiz(0) doubles as a cache flag. Any value of -1 or more than -1 is handled
@@ -348,7 +348,7 @@ Partial Public Class Form1
                     MyColor = picmap(1).GetPixel(i, ymin + j - 100)
                     bright = CInt(MyColor.R / 3 + MyColor.G / 3 + MyColor.B / 3)
                     If bright < brightup - 20 Then
-                        dpInch = CLng(dpInch + (bright + brightup) / 2)
+                        brightsum = CLng(brightsum + (bright + brightup) / 2)
                         ' Setting j past 200 ends the For loop after this pass. The same trick
                         ' with i = 10, i = 190 and i = wmax is used below.
                         j = 999
@@ -358,7 +358,7 @@ Partial Public Class Form1
 
             Next i
 
-            TrackBar3Limit.Value = Math.Max(TrackBar3Limit.Minimum, Math.Min(TrackBar3Limit.Maximum, CInt(dpInch / wmax)))
+            TrackBar3Limit.Value = Math.Max(TrackBar3Limit.Minimum, Math.Min(TrackBar3Limit.Maximum, CInt(brightsum / wmax)))
             Label14Limit.Text = lng(43, LangBox.SelectedIndex) & Str(TrackBar3Limit.Value)
         End If
         modus = "hori"
@@ -611,7 +611,7 @@ Partial Public Class Form1
         If fina > "" Then doHoriV()
     End Sub
 
-    Private Sub TrackBar2_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar2HoriV.Scroll
+    Private Sub TrackBar2HoriV_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar2HoriV.Scroll
         If fina > "" Then doHoriV()
     End Sub
 
@@ -644,7 +644,7 @@ Partial Public Class Form1
 
     End Function
 
-    Private Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1HoriH.Scroll
+    Private Sub TrackBar1HoriH_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1HoriH.Scroll
         If busy Then Return
         busy = True
         horiz(0) = -1

@@ -251,8 +251,8 @@ Partial Public Class Form1
         Dim pts(2) As Point
         Dim slb As Bitmap = New Bitmap(PictureBoxSlider.Width, PictureBoxSlider.Height)
         Using grafix As Graphics = Graphics.FromImage(slb)
-            Dim blake As Integer = PictureBoxSlider.Width / 2 - 40
-            grafix.DrawImage(sback, blake, 0)
+            Dim links As Integer = PictureBoxSlider.Width / 2 - 40
+            grafix.DrawImage(sback, links, 0)
             For i As Integer = 1 To 7
                 Dim tmplen As Integer = sli(i).fr - sli(i).fl
                 grafix.FillRectangle(Brushes.White, sli(i).lf, sli(i).tp, sli(i).wi, sli(i).hi)
@@ -347,7 +347,7 @@ Partial Public Class Form1
     End Sub
 
     Public Sub start()
-        Dim dpi As Single
+        Dim zahl As Single
         Dim ex As String
         Dim exc As Integer
         Dim dt As System.DateTime
@@ -362,13 +362,13 @@ Partial Public Class Form1
         colorchanged = False 'Kontrast und Farbe noch nicht geändert
         ' Every value is reset to "?" so that a tag missing from the new file does not keep the
         ' previous file's value.
-        For dpi = 1 To exli(0).num ' liste mit ??? vorbesetzen
-            exli(dpi).val = "?"
+        For zahl = 1 To exli(0).num ' liste mit ??? vorbesetzen
+            exli(zahl).val = "?"
         Next
         resetColors() 'die Werte die den current zustand beschreiben setzen
         Label1Groesse.Text = lng(14, LangBox.SelectedIndex) & " " & LTrim(Str(picdim(0, 0))) _
         & " x " & LTrim(Str(picdim(0, 1)))
-        dpi = 0
+        zahl = 0
         ex = ""
         ' An exact 2:1 check is done in integers. Otherwise the ratio is rounded to two decimals,
         ' e.g. 6000 x 3008 gives 1.99 and is shown in red.
@@ -376,8 +376,8 @@ Partial Public Class Form1
             ex = "2:1"
             LabelAspectRatio.ForeColor = Color.ForestGreen
         Else
-            dpi = Int(100 * picdim(0, 0) / picdim(0, 1) + 0.5) / 100
-            ex = LTrim(Str(dpi))
+            zahl = Int(100 * picdim(0, 0) / picdim(0, 1) + 0.5) / 100
+            ex = LTrim(Str(zahl))
             LabelAspectRatio.ForeColor = Color.Red
         End If
         LabelAspectRatio.Text = ex
