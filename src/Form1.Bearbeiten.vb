@@ -48,18 +48,10 @@ Partial Public Class Form1
              New Single() {i + hue, i + hue, i + hue, 0, 1}
                                                             })
 
-        Dim CMy As New Imaging.ColorMatrix(New Single()() {
-             New Single() {0, 0, 0, 0, 0},
-             New Single() {0, 0, 0, 0, 0},
-             New Single() {0, 0, 0, 0, 0},
-             New Single() {0, 0, 0, 1, 0},
-             New Single() {0, 0, 0, 0, 1}
-                                                            })
-
         ' GDI+ multiplies a row vector by the matrix, so CM * Cus applies the per-channel gains
         ' first and saturation/contrast second. Swapping the arguments changes the result whenever
         ' the gains differ.
-        CMy = MatrixMultiply(CM, Cus)
+        Dim CMy As Imaging.ColorMatrix = MatrixMultiply(CM, Cus)
         CA.SetColorMatrix(CMy)
         ' Gamma is kept out of the matrix because it is not linear. ImageAttributes applies it on
         ' top of the matrix.
@@ -319,9 +311,9 @@ Partial Public Class Form1
         Dim p, dx, ddx As Single
         Dim brightsum As Long
 
-        w = picmap(1).Width()
+        w = picmap(1).Width
         wmax = w - 1
-        ymin = CInt(picmap(1).Height() / 2)
+        ymin = CInt(picmap(1).Height / 2)
         brightsum = 0
         If fina = "" Then myPen.Dispose() : Exit Sub
 
@@ -397,7 +389,7 @@ Partial Public Class Form1
         Next i
         For i = 0 To wmax
             If horiz(i) > 0 Then
-                j = CInt(horiz(i) + 100 - ymin)
+                j = horiz(i) + 100 - ymin
                 horizid(j) = horizid(j) + 1
             End If
         Next i
@@ -443,10 +435,10 @@ Partial Public Class Form1
 
         ' p is the preview-to-full height ratio, so y0 is in full-resolution pixels, positive
         ' above the band centre. For example, p = 0.25 and y1 = 80 give (100 - 80) / 0.25 = 80.
-        p = picmap(1).Height() / picmap(0).Height()
+        p = picmap(1).Height / picmap(0).Height
         horipkt(0).y0 = CInt((100 - horipkt(0).y1) / p)
         horipkt(1).y0 = CInt((100 - horipkt(1).y1) / p)
-        dx = CInt(horipkt(0).y0 - horipkt(1).y0) / 2
+        dx = (horipkt(0).y0 - horipkt(1).y0) / 2
 
         dx = Int(dx + 0.5)
 
@@ -508,7 +500,7 @@ Partial Public Class Form1
             horipkt(0).x0 = CInt(ax / p)
             horipkt(0).x2 = CInt(ax * 360 / w)
             Dreieck3(ax, qsr, horipkt(0).y0, Color.Lime, gr)
-            herr = Me.getHoriV
+            herr = getHoriV()
 
             ' The red line is the expected horizon, ymin + p * amplitude * sin(angle + phase). The
             ' amplitude herr is in full-resolution pixels and is scaled by p to the preview.
@@ -678,10 +670,6 @@ Partial Public Class Form1
             Radio100.Checked = True
         End If
         TrackBar2HoriV.Value = tmp
-        tmp = horipkt(1).x1
-        If tmp < horipkt(0).x1 Then tmp += picmap(1).Width
-        tmp = CInt((tmp - (horipkt(0).x1)) / 2)
-        tmp = -tmp
         ' The phase is the mean angle of the two extremes, reflected against 180 or 360 depending
         ' on which extreme lies first.
         tmp = CInt((horipkt(0).x2 + horipkt(1).x2) / 2)

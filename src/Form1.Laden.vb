@@ -234,7 +234,7 @@ Partial Public Class Form1
             ' The grey ramp uses j = 7 * i + 23, which gives 51 to 254 for i = 4 to 33. A larger i
             ' would exceed 255 and make FromArgb throw.
             For i As Integer = 4 To 33
-                j = Int(7 * i) + 23
+                j = 7 * i + 23
                 g.FillRectangle(New SolidBrush(Color.FromArgb(j, j, j)), 38 + i, 2, 7, 34)
             Next
             g.FillRectangle(New SolidBrush(Color.FromArgb(200, 200, 200)), 42, 44, 36, 17)
@@ -320,9 +320,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1Laden.Click
-        Dim i As Integer
         Dim fos As OpenFileDialog = New OpenFileDialog
-        i = fos.ShowDialog
+        fos.ShowDialog()
         ' A cancelled dialog leaves FileName empty, and the previous picture is kept.
         If fos.FileName = "" Then fos.Dispose() : Exit Sub
         Me.Text = ""
@@ -349,7 +348,6 @@ Partial Public Class Form1
     Public Sub start()
         Dim zahl As Single
         Dim ex As String
-        Dim exc As Integer
         Dim dt As System.DateTime
         Me.Text = "PanoFix: " & fina
         picdim(0, 0) = picmap(0).Width ' breite und Höhe des Originalbildes ...
@@ -368,11 +366,9 @@ Partial Public Class Form1
         resetColors() 'die Werte die den current zustand beschreiben setzen
         Label1Groesse.Text = lng(14, LangBox.SelectedIndex) & " " & LTrim(Str(picdim(0, 0))) _
         & " x " & LTrim(Str(picdim(0, 1)))
-        zahl = 0
-        ex = ""
         ' An exact 2:1 check is done in integers. Otherwise the ratio is rounded to two decimals,
         ' e.g. 6000 x 3008 gives 1.99 and is shown in red.
-        If 2 * picdim(0, 1) = 1 * picdim(0, 0) Then
+        If 2 * picdim(0, 1) = picdim(0, 0) Then
             ex = "2:1"
             LabelAspectRatio.ForeColor = Color.ForestGreen
         Else
@@ -385,14 +381,12 @@ Partial Public Class Form1
         'jetzt die Exif Daten einlesen (compliated)
         ex = add34(exloc) + " -s " + add34(fina) + " -v > " + add34(fitmp)
         batch(ex)
-        exc = 0
         TextBoxMod.Text = "" 'damit kein Unfug stehen bleibt!
         TextBoxMak.Text = "" 'damit kein Unfug stehen bleibt!
         GPSOK.Text = ""
         FileOpen(1, fitmp, OpenMode.Input)
         Try
             Do Until EOF(1)
-                exc = exc + 1
                 exifdat(LineInput(1))
             Loop
         Finally
@@ -458,10 +452,8 @@ Partial Public Class Form1
     End Sub
 
     Public Function add34(ByVal f As String) As String
-        Dim tx As String
         ' The path is wrapped in double quotes (character 34).
-        tx = ControlChars.Quote + f + ControlChars.Quote
-        add34 = tx
+        add34 = ControlChars.Quote + f + ControlChars.Quote
     End Function
 
     Public Function coord(ByVal tx As String) As String
@@ -526,20 +518,16 @@ Partial Public Class Form1
     End Sub
 
     Public Function exiflab(ByVal e As String, ByVal l As Integer) As String
-        Dim t As String
         ' Throws if l exceeds the length of e.
-        t = UCase(e.Substring(0, l))
-        exiflab = t
+        exiflab = UCase(e.Substring(0, l))
     End Function
 
     Public Function exifval(ByVal e As String) As String
         Dim i As Integer
-        Dim t As String
         i = InStr(e, " : ")
         ' The value is taken starting after " : ". When that marker is missing, InStr gives 0 and
         ' only the first two characters are dropped.
-        t = e.Substring(i + 2)
-        exifval = t
+        exifval = e.Substring(i + 2)
     End Function
 
     ''' <summary>
