@@ -182,8 +182,8 @@ Partial Public Class Form1
         d.Filter = "Programme|*.exe"
         Do
             akerg = d.ShowDialog
-            ' 1 is DialogResult.OK. On cancel, exloc stays unchanged.
-            If akerg <> 1 Then Return
+            ' On cancel, exloc stays unchanged.
+            If akerg <> DialogResult.OK Then Return
             anam = LCase(file(d.FileName))
             d.Title = anam & lng(67, LangBox.SelectedIndex)
         Loop Until anam = "exiftool.exe"
@@ -198,7 +198,7 @@ Partial Public Class Form1
         d = FolderBrowserDialog1
         d.SelectedPath = verz(fibat)
         akerg = d.ShowDialog
-        If akerg <> 1 Then Return
+        If akerg <> DialogResult.OK Then Return
         ' Only the folder is chosen. The file name is always exiftool.bat.
         fibat = d.SelectedPath & "\exiftool.bat"
         Label54BatchLoc.Text = fibat
@@ -210,7 +210,7 @@ Partial Public Class Form1
         d = FolderBrowserDialog1
         d.SelectedPath = verz(fitmp)
         akerg = d.ShowDialog
-        If akerg <> 1 Then Return
+        If akerg <> DialogResult.OK Then Return
         fitmp = d.SelectedPath & "\exiftool.txt"
         Label56TempTxtLoc.Text = fitmp
     End Sub

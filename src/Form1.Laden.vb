@@ -39,9 +39,7 @@ Partial Public Class Form1
         RegCreate(regsoft, regprog)
         ' The default batch and text file paths depend on the current directory at load time.
         Dim rf As String = CurDir()
-        ' This path is written out literally and must match Software\regsoft\regprog as created by
-        ' RegCreate, here and in RegistrySave.
-        Dim sa As String = "Software\SymeRio\PanoramaFixer"
+        Dim sa As String = "Software\" + regsoft + "\" + regprog
         Dim rk As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser
         Dim sk As Microsoft.Win32.RegistryKey = rk.OpenSubKey(sa)
         Me.Top = sk.GetValue("MainFormTop", 50)
@@ -63,7 +61,7 @@ Partial Public Class Form1
 
     Sub RegistrySave()
         RegCreate(regsoft, regprog)
-        Dim sa As String = "Software\SymeRio\PanoramaFixer"
+        Dim sa As String = "Software\" + regsoft + "\" + regprog
         Dim rk As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser
         ' The key is opened writable because SetValue needs write access.
         Dim sk As Microsoft.Win32.RegistryKey = rk.OpenSubKey(sa, True)
@@ -145,10 +143,10 @@ Partial Public Class Form1
 
         reload()
 
-        ' Without the metadata tool, loading is disabled and the settings tab (index 4) is shown.
+        ' Without the metadata tool, loading is disabled and the settings tab is shown.
         If Not FileIO.FileSystem.FileExists(exloc) Then
             Button1Laden.Enabled = False
-            TabControl1.SelectTab(4)
+            TabControl1.SelectTab(TabPage5)
             MessageBox.Show(lng(65, LangBox.SelectedIndex))
         End If
     End Sub
